@@ -1,0 +1,4 @@
+Partial Class Manager
+    Inherits System.Windows.Forms.Form
+
+End Class
