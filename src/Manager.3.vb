@@ -466,7 +466,7 @@ BadTest:
       CurrentOperation = 5
     Else
       ' With the port closed, the button starts port discovery instead.
-      ComState = ComStates.Discover
+      ComState = CommStates.Discover
 
     End If
   End Sub

@@ -786,7 +786,7 @@ Partial Public Class Manager
 
     End Sub
 
-    Private Sub ConfgureTCPIPConnectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ConfgureTCPIPConnectionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfgureTCPIPConnectionToolStripMenuItem.Click
         IPComm.Show()
     End Sub
 
@@ -994,7 +994,7 @@ Partial Public Class Manager
 
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CH4button.Click
         TestChannel.Value = 4
     End Sub
 

@@ -184,6 +184,7 @@ Partial Class Manager
     Friend WithEvents GPSmode As System.Windows.Forms.ComboBox
     Friend WithEvents Update10 As System.Windows.Forms.CheckBox
     Friend WithEvents WMXToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConfgureTCPIPConnectionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PLtab As System.Windows.Forms.TabPage
     Friend WithEvents ManDownGroup As System.Windows.Forms.GroupBox
     Friend WithEvents UpdatePL1 As System.Windows.Forms.CheckBox

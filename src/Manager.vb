@@ -46,6 +46,7 @@ Partial Public Class Manager
         Me.LoadRadioSetupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.SaveRadioSetupToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.WMXToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ConfgureTCPIPConnectionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.ViewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.BasicToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
@@ -646,7 +647,7 @@ Partial Public Class Manager
         '
         'FileToolStripMenuItem
         '
-        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LoadRadioSetupToolStripMenuItem, Me.SaveRadioSetupToolStripMenuItem, Me.WMXToolStripMenuItem, Me.ExitToolStripMenuItem})
+        Me.FileToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.LoadRadioSetupToolStripMenuItem, Me.SaveRadioSetupToolStripMenuItem, Me.WMXToolStripMenuItem, Me.ConfgureTCPIPConnectionToolStripMenuItem, Me.ExitToolStripMenuItem})
         Me.FileToolStripMenuItem.Name = "FileToolStripMenuItem"
         Me.FileToolStripMenuItem.Size = New System.Drawing.Size(35, 20)
         Me.FileToolStripMenuItem.Text = "&File"
@@ -668,6 +669,12 @@ Partial Public Class Manager
         Me.WMXToolStripMenuItem.Name = "WMXToolStripMenuItem"
         Me.WMXToolStripMenuItem.Size = New System.Drawing.Size(159, 22)
         Me.WMXToolStripMenuItem.Text = "WMX"
+        '
+        'ConfgureTCPIPConnectionToolStripMenuItem
+        '
+        Me.ConfgureTCPIPConnectionToolStripMenuItem.Name = "ConfgureTCPIPConnectionToolStripMenuItem"
+        Me.ConfgureTCPIPConnectionToolStripMenuItem.Size = New System.Drawing.Size(159, 22)
+        Me.ConfgureTCPIPConnectionToolStripMenuItem.Text = "TCP/IP Connection"
         '
         'ExitToolStripMenuItem
         '
