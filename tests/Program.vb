@@ -42,6 +42,9 @@ Public Module Program
         StartRadio()
         Dim Ready As New Threading.ManualResetEvent(False)
         UiThread = New Threading.Thread(Sub()
+                                            ' The program finds Manager.ini and Data beside its own exe, not beside the test host.
+                                            Dim Info = GetType(ApplicationServices.ApplicationBase).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(F) F.FieldType Is GetType(ApplicationServices.AssemblyInfo))
+                                            Info.SetValue(WindowsApplication1.My.MyProject.Application, New ApplicationServices.AssemblyInfo(GetType(Manager).Assembly))
                                             TheManager = WindowsApplication1.My.MyProject.Forms.Manager
                                             TheManager.Show()
                                             Ready.Set()

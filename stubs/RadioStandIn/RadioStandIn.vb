@@ -15,7 +15,7 @@ Module StandIn
     ReadOnly PlainDefaults As String() = {
         "ATBD=5", "ATR2=2", "ATBC=0", "ATCH=0", "ATNS=1", "ATND=8", "ATGP=0", "ATNB=0",
         "ATMY=0001", "ATDT=FFFF", "ATIO=0", "ATXR=0", "ATL=0", "ATPO=50", "ATR3=10", "ATRV=0",
-        "NMEAOUT=0", "ATTT=256", "GPS=0", "MANDOWN=0", "SLOTTIME=100", "NMEARATE=5",
+        "NMEAOUT=0", "ATTT=256", "GPS=0", "MANDOWN=0", "SLOTTIME=100", "SLOTQTY=10", "SLOTNUM=1", "NMEARATE=5",
         "DATAMUTE=0", "TDMATIME=10", "TXRATE=30", "PREFIX=RM", "IDLERATE=60", "TRIGDX=0",
         "TRIGSPEED=0", "PROX=0", "TRIGBITS=7", "TRIGEX=0", "TRIGPOL=0", "KEYPHRASE=0",
         "ATSM=0", "ATR9=100", "ATRL=0", "ATRH=0", "AT$P=0", "ATR0=0", "ATRA=300", "ATR8=0", "ATFX=0"}
