@@ -8,6 +8,7 @@ Public Module Program
     Private UiThread As Threading.Thread
     Private Started As Boolean
     Private TheManager As Manager
+    Private Pump As Control
 
     ' The default instance of the UI thread, the one the program's own code uses.
     Public ReadOnly Property Main As Manager
@@ -46,6 +47,9 @@ Public Module Program
                                             Dim Info = GetType(ApplicationServices.ApplicationBase).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).First(Function(F) F.FieldType Is GetType(ApplicationServices.AssemblyInfo))
                                             Info.SetValue(WindowsApplication1.My.MyProject.Application, New ApplicationServices.AssemblyInfo(GetType(Manager).Assembly))
                                             TheManager = WindowsApplication1.My.MyProject.Forms.Manager
+                                            Pump = New Control
+                                            Pump.CreateControl()
+                                            Dim H As IntPtr = Pump.Handle
                                             TheManager.Show()
                                             Ready.Set()
                                             Application.Run()
@@ -57,11 +61,55 @@ Public Module Program
     End Sub
 
     Public Function Act(Of T)(ByVal F As Func(Of T)) As T
-        Return Main.Invoke(F)
+        Start()
+        Return Pump.Invoke(F)
     End Function
 
     Public Sub Act(ByVal A As Action)
-        Main.Invoke(A)
+        Start()
+        Pump.Invoke(A)
+    End Sub
+
+    ' Starts what may show a modal message box, without waiting for it.
+    Public Sub Begin(ByVal A As Action)
+        Start()
+        Pump.BeginInvoke(A)
+    End Sub
+
+    ' Presses a button of the message box that the program shows and returns the box's text.
+    Public Function Answer(ByVal Button As String) As String
+        Dim Text As String = Nothing
+        Assert.True(WaitFor(Function()
+                                For Each F As Form In Application.OpenForms
+                                    Dim Fields = F.GetType.GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                                    Dim Buttons = Fields.FirstOrDefault(Function(X) X.Name = "buttons")
+                                    If Buttons Is Nothing Then Continue For
+                                    For Each C As Button In Buttons.GetValue(F)
+                                        If C IsNot Nothing AndAlso C.Text.Replace("&", "") = Button Then
+                                            Text = Fields.First(Function(X) X.Name = "msgbox_text").GetValue(F)
+                                            C.PerformClick()
+                                            Return True
+                                        End If
+                                    Next
+                                Next
+                                Return False
+                            End Function))
+        Return Text
+    End Function
+
+    ' The program's other forms; read them on the UI thread only (inside Act).
+    Friend ReadOnly Property Forms As WindowsApplication1.My.MyProject.MyForms
+        Get
+            Return WindowsApplication1.My.MyProject.Forms
+        End Get
+    End Property
+
+    ' Starts a new Manager after the last one ended, as a new start of the program does.
+    Public Sub Restart()
+        Act(Sub()
+                TheManager = WindowsApplication1.My.MyProject.Forms.Manager
+                TheManager.Show()
+            End Sub)
     End Sub
 
     Public Function WaitFor(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Integer = 20) As Boolean
@@ -82,9 +130,13 @@ Public Module Program
                 Main.DiscoverButton.PerformClick()
             End Sub)
         Assert.True(WaitFor(Function() Connected2Radio And Main.QueueSize.Text = "0" And Main.VersionBox.Text <> "" And CurrentOperation = 0))
+        Settle()
     End Sub
 
+    ' Waits until the queue is empty and the last reply is in.
     Public Sub Settle()
+        Assert.True(WaitFor(Function() Main.QueueSize.Text = "0" And CurrentOperation = 0))
+        Threading.Thread.Sleep(500)
         Assert.True(WaitFor(Function() Main.QueueSize.Text = "0" And CurrentOperation = 0))
     End Sub
 End Module
