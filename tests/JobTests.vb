@@ -122,7 +122,7 @@ Public Class JobTests
         Act(Sub() Forms.DefaultValues.Hide())
     End Sub
 
-    <Fact(Skip:="Fails in some test orders (state left by an earlier test); see the open issue")>
+    <Fact>
     Public Sub DisconnectClosesThePortAndPressedAgainDiscovers()
         Connect()
         Act(Sub() Main.Interaction.SelectedTab = Main.InteractionTab)
@@ -142,7 +142,7 @@ Public Class JobTests
         Assert.True(Act(Function() Main.Interaction.TabPages.Contains(Main.TabPage2)))
     End Sub
 
-    <Fact(Skip:="Fails in some test orders (state left by an earlier test); see the open issue")>
+    <Fact>
     Public Sub StatisticsShowTheRadiosReplyInTheTerminal()
         Connect()
         Act(Sub() Main.Interaction.SelectedTab = Main.InteractionTab)
@@ -192,7 +192,7 @@ Public Class JobTests
         Assert.Equal(Centre, Act(Function() Main.FreqTree.Nodes(0).Nodes(0).Text))
     End Sub
 
-    <Fact(Skip:="Leaves the stand-in transmitting under Mono and stalls the tests after it; see the open issue")>
+    <Fact>
     Public Sub TestFunctionsReachTheRadio()
         Connect()
         Act(Sub()
@@ -233,7 +233,7 @@ Public Class JobTests
         Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("100234")))
     End Sub
 
-    <Fact(Skip:="The response frame is not yet listed reliably under Mono; see the open issue")>
+    <Fact>
     Public Sub WmxSendsACommandAndListsTheResponse()
         Connect()
         Act(Sub() Main.Interaction.SelectedTab = Main.InteractionTab)

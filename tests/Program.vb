@@ -107,6 +107,9 @@ Public Module Program
     ' Starts a new Manager after the last one ended, as a new start of the program does.
     Public Sub Restart()
         Act(Sub()
+                ' The ended program's process would be gone: its timer and port with it.
+                TheManager.Timer1.Stop()
+                TheManager.SerialPort1.Close()
                 TheManager = WindowsApplication1.My.MyProject.Forms.Manager
                 TheManager.Show()
             End Sub)
@@ -121,15 +124,20 @@ Public Module Program
         Return False
     End Function
 
-    ' Discovers the stand-in and waits until the queue is empty.
+    ' Discovers a newly started stand-in, whatever an earlier test left, and waits until the queue is empty.
     Public Sub Connect()
+        Act(Sub()
+                Main.FlushQueue()
+                If Main.SerialPort1.IsOpen Then Main.SerialPort1.Close()
+                Main.VersionBox.Text = ""
+            End Sub)
+        StartRadio()
         Act(Sub()
                 Main.AutoDetect.Checked = False
                 Main.ComPortList.Text = PORT
-                If Main.SerialPort1.IsOpen Then Main.SerialPort1.Close()
                 Main.DiscoverButton.PerformClick()
             End Sub)
-        Assert.True(WaitFor(Function() Connected2Radio And Main.QueueSize.Text = "0" And Main.VersionBox.Text <> "" And CurrentOperation = 0))
+        Assert.True(WaitFor(Function() Connected2Radio And Main.QueueSize.Text = "0" And Main.VersionBox.Text <> "" And CurrentOperation = 0), Act(Function() Main.SatusTextTop.Text & " " & ErrorLog))
         Settle()
     End Sub
 
