@@ -17,6 +17,9 @@ Public Class JobTests
         Assert.Equal("/dev/ttyUSB5", SerPortNum)
         Assert.Equal(3, Act(Function() Main.ModelNumBox.SelectedIndex))
         Assert.True(FactoryFunctions)
+        File.WriteAllText(Ini, "MODEL, RV-X9" & vbCrLf)
+        Begin(Sub() LoadConfig(Ini))
+        Assert.Contains("Unsupported model: RV-X9", Answer("OK"))
         Act(Sub() Main.ModelNumBox.SelectedIndex = 2)
         Dim Missing As String = Temp("Manager.ini")
         Begin(Sub() LoadConfig(Missing))
@@ -47,6 +50,7 @@ Public Class JobTests
         Act(Sub()
                 Main.ClearUpdates.PerformClick()
                 Main.MyIDBox.Text = "00A5"
+                Main.AddrMask.Text = "F***"
                 Main.Update2.Checked = True
                 Main.FreqTree.Nodes(1).Nodes(0).Text = "451.5"
                 Main.FreqTree.Nodes(1).Nodes(0).Checked = True
@@ -62,11 +66,13 @@ Public Class JobTests
         Assert.Equal("Store complete.", Act(Function() Main.SatusTextTop.Text))
         Act(Sub()
                 Main.MyIDBox.Text = ""
+                Main.AddrMask.Text = ""
                 Main.RepeaterGrid.Item(0, 2).Value = ""
                 Main.ReadButton.PerformClick()
             End Sub)
         Settle()
         Assert.Equal("00A5", Act(Function() Main.MyIDBox.Text))
+        Assert.Equal("F***", Act(Function() Main.AddrMask.Text))
         Assert.Equal("451.5", Act(Function() Main.FreqTree.Nodes(1).Nodes(0).Text))
         Assert.Equal("12**", Act(Function() Main.RepeaterGrid.Item(0, 2).Value))
         Assert.Equal("0042", Act(Function() Main.RepeaterGrid.Item(1, 2).Value))
@@ -247,10 +253,28 @@ Public Class JobTests
             End Sub)
         Assert.True(WaitFor(Function() Forms.WMX.RxMessageView.Rows.Cast(Of DataGridViewRow).Any(Function(R) ("" & R.Cells("Data").Value).Contains("100234"))))
         Assert.True(Act(Function() Forms.SerialViewer.Visible))
-        Assert.Equal(Chr(4), Act(Function() CStr(Forms.SerialViewer.DataGridViewRX.Rows(0).Cells(0).Value)))
-        Act(Sub() Forms.SerialViewer.Button1.PerformClick())
-        Assert.Equal("0", Act(Function() CStr(Forms.SerialViewer.DataGridViewRX.Rows(0).Cells(0).Value)))
         Act(Sub() Forms.WMX.Hide())
+    End Sub
+
+    <Fact>
+    Public Sub SerialViewerShowsWhatIsSentAndReceivedInTextAndHex()
+        Connect()
+        Act(Sub()
+                Main.Interaction.SelectedTab = Main.InteractionTab
+                Main.WMXToolStripMenuItem.PerformClick()
+                Forms.WMX.BinaryDebugCheck.Checked = True
+                Main.Button1.PerformClick()
+            End Sub)
+        Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("Commands received")))
+        Settle()
+        Dim Cells = Function() Act(Function() (From G In {Forms.SerialViewer.DataGridViewTX, Forms.SerialViewer.DataGridViewRX}, R In {0, 1} Select CStr(G.Rows(R).Cells(0).Value)).ToArray)
+        Assert.Equal({vbCr, "D", vbLf, "A"}, Cells())
+        Act(Sub() Forms.SerialViewer.Button1.PerformClick())
+        Assert.Equal({"0", "0", "0", "0"}, Cells())
+        Act(Sub()
+                Forms.WMX.BinaryDebugCheck.Checked = False
+                Forms.WMX.Hide()
+            End Sub)
     End Sub
 
     <Fact>

@@ -143,7 +143,7 @@ Public Module Program
 
     ' Waits until the queue is empty and the last reply is in.
     Public Sub Settle()
-        Assert.True(WaitFor(Function() Main.QueueSize.Text = "0" And CurrentOperation = 0))
+        Assert.True(WaitFor(Function() Main.QueueSize.Text = "0" And CurrentOperation = 0), Act(Function() Main.QueueSize.Text & " " & CurrentOperation & " " & Main.SatusTextTop.Text & " " & ErrorLog))
         Threading.Thread.Sleep(500)
         Assert.True(WaitFor(Function() Main.QueueSize.Text = "0" And CurrentOperation = 0))
     End Sub
