@@ -251,7 +251,7 @@ Public Class JobTests
                 Forms.WMX.BinaryDebugCheck.Checked = True
                 Forms.WMX.SendButton.PerformClick()
             End Sub)
-        Assert.True(WaitFor(Function() Forms.WMX.RxMessageView.Rows.Cast(Of DataGridViewRow).Any(Function(R) ("" & R.Cells("Data").Value).Contains("100234"))))
+        Assert.True(WaitFor(Function() Forms.WMX.RxMessageView.Rows.Cast(Of DataGridViewRow).Any(Function(R) ("" & R.Cells("Data").Value).Contains("100234") And ("" & R.Cells("Source").Value).StartsWith("0001"))))
         Assert.True(Act(Function() Forms.SerialViewer.Visible))
         Act(Sub() Forms.WMX.Hide())
     End Sub

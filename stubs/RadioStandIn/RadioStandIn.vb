@@ -255,7 +255,8 @@ Module StandIn
             End If
         Next
         Dim fields = header.ToString().Split("!"c, """"c, "#"c)
-        Dim dest = If(fields(0) = "", "0", fields(0))
+        ' The response goes back to the sender (the source field of the request), from this unit.
+        Dim sender = If(fields.Length < 2 OrElse fields(1) = "", "0", fields(1))
         Dim seq = If(fields.Length > 2, fields(2), "")
         Dim answer As String
         If raw(0) = &H44 Then
@@ -265,7 +266,7 @@ Module StandIn
             Reports += 1
             answer = "ACK " & data.Count
         End If
-        Dim head = Cut(Settings("ATMY"), 4) & "!" & Cut(dest, 4) & """" & Cut(seq, 3) & "#" & Cut(Settings("ATGP"), 3) &
+        Dim head = Cut(sender, 4) & "!" & Cut(Settings("ATMY"), 4) & """" & Cut(seq, 3) & "#" & Cut(Settings("ATGP"), 3) &
             "$" & Cut(Math.Abs(LinkLevel).ToString(Inv), 4)
         Dim bytes As New List(Of Byte) From {SOH, &H45}
         bytes.AddRange(Encoding.ASCII.GetBytes(head))
