@@ -571,7 +571,7 @@ Partial Public Class Manager
         OpenFileDialog1.DefaultExt = "rdat"
         OpenFileDialog1.Title = "Load Radio Setup Information"
         OpenFileDialog1.FileName = "*rdat"
-        OpenFileDialog1.Filter = "*rdat|Radio Config Files (*.rdat)"
+        OpenFileDialog1.Filter = "Radio Config Files (*.rdat)|*rdat"
         OpenFileDialog1.InitialDirectory = My.Application.Info.DirectoryPath + DataDirectory
         If OpenFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         If OpenFileDialog1.CheckFileExists() Then

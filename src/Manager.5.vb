@@ -261,7 +261,7 @@ Partial Public Class Manager
         If SerialPort1.IsOpen Then
             SerialPort1.Write(Chr(13))
             SerialPort1.Write(Chr(13))
-            RadioIsTransmitting = True
+            RadioIsTransmitting = False
             UnkeyButton.BackColor = TXsquarebutton.BackColor
         End If
 
@@ -566,7 +566,8 @@ Partial Public Class Manager
     End Sub
 
     Private Sub IndexToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndexToolStripMenuItem.Click
-        Help.ShowHelpIndex(Me, Me.HelpProvider1.HelpNamespace)
+        ' Mono's ShowHelpIndex does nothing: the viewer opens the file, its index beside the contents.
+        Help.ShowHelp(Me, Me.HelpProvider1.HelpNamespace)
 
     End Sub
 

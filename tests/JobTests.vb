@@ -154,9 +154,9 @@ Public Class JobTests
         Act(Sub() Main.Interaction.SelectedTab = Main.InteractionTab)
         Act(Sub() Main.Button1.PerformClick())
         Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("Commands received")))
-        Act(Sub() Main.Button4.PerformClick())
-        Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("Pings")))
         Act(Sub() Main.Button2.PerformClick())
+        Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("Pings")))
+        Act(Sub() Main.Button4.PerformClick())
         Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("GPS mode")))
     End Sub
 
@@ -213,6 +213,7 @@ Public Class JobTests
             Act(Sub() Main.UnkeyButton.PerformClick())
         End Try
         Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("UNKEYED")))
+        Assert.False(RadioIsTransmitting)
         Act(Sub() Main.Button8.PerformClick())
         Settle()
         Assert.Equal(10, Act(Function() CInt(Main.PowerOutputSetting.Value)))
@@ -294,11 +295,22 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Public Sub HelpShowsTheVersionAndHandsOnTheHelpFile()
+    Public Sub HelpShowsTheVersionAndOpensTheHelpFileInTheViewer()
         Begin(Sub() Main.AboutToolStripMenuItem.PerformClick())
         Assert.Contains("Version 1.0.0", Answer("OK"))
-        Begin(Sub() Main.ContentsToolStripMenuItem.PerformClick())
-        Assert.Contains("RMhelp.chm", Answer("OK"))
+        ' As the README starts it: from its output folder, with xchm as the help viewer.
+        Environment.CurrentDirectory = Path.GetDirectoryName(GetType(Manager).Assembly.Location)
+        Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", "xchm")
+        Assert.True(File.Exists("RMhelp.chm"))
+        Dim Viewer = Function() Process.GetProcessesByName("xchm").FirstOrDefault(Function(P) File.ReadAllText("/proc/" & P.Id & "/cmdline").Contains("RMhelp.chm"))
+        For Each Item In {Main.ContentsToolStripMenuItem, Main.IndexToolStripMenuItem}
+            Begin(Sub() Item.PerformClick())
+            Assert.True(WaitFor(Function() Viewer() IsNot Nothing))
+            Using P As Process = Viewer()
+                P.Kill()
+                P.WaitForExit()
+            End Using
+        Next
     End Sub
 
     <Fact>

@@ -87,7 +87,7 @@ Public Class RuleTests
                     Main.WriteButton.PerformClick()
                 End Sub)
             Settle()
-            Act(Sub() Main.Button4.PerformClick())
+            Act(Sub() Main.Button2.PerformClick())
             Assert.True(WaitFor(Function() Main.TerminalWindow.Text.Contains("Settings saved: " & IIf(Version = "B18", 0, 1))))
         Next
     End Sub

@@ -218,9 +218,9 @@ Module StandIn
             Case "STAT"
                 If value = "" Then Return New List(Of String) From {
                     "Commands received: " & Commands, "Replies sent: " & Replies, "Errors: " & Errors, "WMX frames: " & Frames}
-                If value = "1" Then Return New List(Of String) From {
-                    "Pings: " & Pings, "TX keyups: " & Keyups, "Settings saved: " & Saves, "Sessions: " & Sessions}
                 If value = "2" Then Return New List(Of String) From {
+                    "Pings: " & Pings, "TX keyups: " & Keyups, "Settings saved: " & Saves, "Sessions: " & Sessions}
+                If value = "1" Then Return New List(Of String) From {
                     "GPS mode: " & Settings("GPS"), "NMEA out: " & Settings("NMEAOUT"), "Reports sent: " & Reports}
                 Return Nothing
             Case "ATSV"
