@@ -85,6 +85,7 @@ FileError:
             FileClose(2)
         Catch ex As Exception
             FileClose(2)
+            MsgBox("Cannot save " & ConfigFile & ". " & ex.Message)
             Return
         End Try
 
@@ -155,6 +156,7 @@ FileError:
         Exit Sub 'All done if no failure.
 
 FileError:
+        FileClose(AL)
         ans = MsgBox("Critical Error!  Manager.ini file is corrupt or missing. Line:" + Str(I) + " " + tStr + vbCr + "Recreate it?", MsgBoxStyle.YesNo)
         If ans = MsgBoxResult.Yes Then
             SaveConfig(ConfigFile)

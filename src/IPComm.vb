@@ -146,7 +146,8 @@ Public Class IPComm
             End If
 
         Catch ex As Exception
-
+            DataChannel(I).OpenErr = True
+            MsgBox("Error with Port:" & Str(I) & ". Check Communication configuration. " & ex.Message, MsgBoxStyle.Critical)
         End Try
 
     End Sub
@@ -174,10 +175,11 @@ Public Class IPComm
     End Sub
 
     ''' <summary>
-    ''' CheckedChanged fires on both checking and unchecking, so the start call runs either way. Val
+    ''' CheckedChanged fires on both checking and unchecking; only checking starts the listener. Val
     ''' turns non-numeric text into 0.
     ''' </summary>
     Private Sub TCP_listen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCP_listen.CheckedChanged
+        If Not TCP_listen.Checked Then Exit Sub
         Try
             Dim MyPort As Integer
             MyPort = CType(Val(PortTexBox.Text), Integer)
@@ -212,10 +214,10 @@ Public Class IPComm
 
 
     ''' <summary>
-    ''' This also fires when the button is unchecked.
+    ''' This also fires when the button is unchecked; only checking it stops the listener.
     ''' </summary>
     Private Sub TCP_none_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TCP_none.CheckedChanged
-        My.Forms.MyTCPio.MyTCPioPause(MyChannel)
+        If TCP_none.Checked Then My.Forms.MyTCPio.MyTCPioPause(MyChannel)
     End Sub
 
 

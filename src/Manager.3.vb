@@ -102,7 +102,7 @@ Partial Public Class Manager
           IFbox.Enabled = True
           IFbox.Visible = True
         Else
-          VersionBox.Text = ""
+          DisplayIF("")
           IFbox.Enabled = False
         End If
       Case "ATSM"
@@ -126,14 +126,14 @@ Partial Public Class Manager
           ChannelNumber.Value = -1
         End If
       Case "ATBD"
-        If (NumyVal <= Serial1BaudList.Items.Count And Pos > 0) Then
+        If (NumyVal < Serial1BaudList.Items.Count And Pos > 0) Then
           Serial1BaudList.SelectedIndex = NumyVal
         Else
           ' A missing or out-of-range baud index falls back to the first entry.
           Serial1BaudList.SelectedIndex = 0
         End If
       Case "ATR2"
-        If NumyVal <= OTABaudList.Items.Count And Pos > 0 Then
+        If NumyVal < OTABaudList.Items.Count And Pos > 0 Then
           OTABaudList.SelectedIndex = NumyVal
         End If
       Case "ATBC"

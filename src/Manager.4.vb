@@ -51,7 +51,8 @@ Partial Public Class Manager
         Dim j As Integer
         Update1.Checked = True
         i = e.Node.Index
-        ' Assumes the edited node is a frequency child. A top-level channel node has no Parent.
+        ' Only a frequency child is edited; a top-level channel node has no Parent and keeps its name.
+        If e.Node.Parent Is Nothing Then e.CancelEdit = True : Exit Sub
         j = e.Node.Parent.Index
         ' Both the RX and TX children are flagged, so StoreFrequencies resends the whole channel.
         FreqTree.Nodes.Item(j).Nodes(0).Checked = True
@@ -85,31 +86,31 @@ Partial Public Class Manager
         ' When FindString finds no match, the index becomes -1.
         Serial1BaudList.SelectedIndex = Serial1BaudList.FindString(Serial1BaudList.Text)
         PutInCommandQueue("ATBD", Serial1BaudList.SelectedIndex)
-        If StopBitsBox.Visible Then
+        If StopBitsBox.Enabled Then
             PutInCommandQueue("ATNS", Str(StopBitsBox.Value))
         End If
         ComParity.SelectedIndex = ComParity.FindString(ComParity.Text)
-        If ComParity.Visible Then
+        If ComParity.Enabled Then
             PutInCommandQueue("ATNB", Str(ComParity.SelectedIndex))
         End If
         S = Str(IsTrue(HW_Flow_Control.Checked))
 
-        If HW_Flow_Control.Visible Then
+        If HW_Flow_Control.Enabled Then
             PutInCommandQueue("ATCH", S)
         End If
         S = Str(SerTimeout.Value)
-        If SerTimeout.Visible Then
+        If SerTimeout.Enabled Then
             PutInCommandQueue("ATR3", S)
         End If
-        If NumDataBits.Visible Then
+        If NumDataBits.Enabled Then
             PutInCommandQueue("ATND", Str(NumDataBits.Value))
         End If
     End Sub
     Public Sub StoreKeyphrase()
         If EncryptionCheck.Checked Then
-            ' The length is checked before trimming, but the trimmed text is what gets queued. An
-            ' invalid length shows a message and queues nothing.
-            If KeyPhrase.Text.Length >= 3 And KeyPhrase.Text.Length <= 16 Then
+            ' The trimmed text is checked and queued. An invalid length shows a message and queues
+            ' nothing.
+            If Trim(KeyPhrase.Text).Length >= 3 And Trim(KeyPhrase.Text).Length <= 16 Then
                 PutInCommandQueue("KEYPHRASE", Trim(KeyPhrase.Text))
             Else
                 MsgBox("Invalid Keyphrase. It must be 3-16 characters.")
@@ -217,7 +218,7 @@ Partial Public Class Manager
             PutInCommandQueue("datamute", "0")
         End If
 
-        If SlotNumber.Visible Then
+        If SlotNumber.Enabled Then
             PutInCommandQueue("SLOTNUM", SlotNumber.Value.ToString) ' Send slot number
         End If
 
@@ -228,33 +229,33 @@ Partial Public Class Manager
 
     Public Sub StoreAdvancedSettings()
         IOModeCombo.SelectedIndex = IOModeCombo.FindString(IOModeCombo.Text)
-        If IOModeCombo.Visible Then
+        If IOModeCombo.Enabled Then
             PutInCommandQueue("ATIO", Str(IOModeCombo.SelectedIndex))
         End If
-        If LEDgroup.Visible Then
+        If LEDgroup.Enabled Then
             PutInCommandQueue("ATL", Str(IsTrue(LEDsOFF.Checked)))
         End If
-        If RemoteAccessCheck.Visible Then
+        If RemoteAccessCheck.Enabled Then
             ' The checkbox is inverted, so checking remote access sends 0.
             PutInCommandQueue("ATRV", Str(IsTrue(Not (RemoteAccessCheck.Checked))))
         End If
-        If PowerOutputSetting.Enabled And PowerOutputSetting.Visible Then
+        If PowerOutputSetting.Enabled Then
             PutInCommandQueue("ATPO", Str(PowerOutputSetting.Value))
         End If
-        If MaxPacket.Visible Then
+        If MaxPacket.Enabled Then
             PutInCommandQueue("ATTT", Str(MaxPacket.Value))
         End If
-        If OTABaudList.Visible Then
+        If OTABaudList.Enabled Then
             OTABaudList.SelectedIndex = OTABaudList.FindString(OTABaudList.Text)
             PutInCommandQueue("ATR2", Str(OTABaudList.SelectedIndex))
         End If
 
-        If IFbox.Visible And IFbox.Enabled And NarrowButton.Enabled Then
+        If IFbox.Enabled And NarrowButton.Enabled Then
             ' When neither bandwidth button is checked, no ATBW is queued.
             If NarrowButton.Checked Then PutInCommandQueue("ATBW", "N")
             If WideButton.Checked Then PutInCommandQueue("ATBW", "W")
         End If
-        If SleepModeGroup.Visible And SleepModeGroup.Enabled Then
+        If SleepModeGroup.Enabled Then
             ' Only modes 0, 1, 2 and 4 can be sent.
             If SM0.Checked Then PutInCommandQueue("ATSM", "0")
             If SM1.Checked Then PutInCommandQueue("ATSM", "1")
@@ -426,6 +427,7 @@ Partial Public Class Manager
         Dim temp As String = MakeMask(AddrMask.Text)
         If temp <> AddrMask.Text.Trim Then
             AddrMask.Text = temp
+            AddrMask.SelectionStart = AddrMask.TextLength
         End If
         Update2.Checked = True
         If Not AddrMask.Visible Then

@@ -24,7 +24,7 @@ Partial Public Class Manager
         Else
             RepeaterGrid.Enabled = False
             RepeatCaption.Enabled = False
-            RepeaterGrid.CurrentCell.Selected = False
+            If RepeaterGrid.CurrentCell IsNot Nothing Then RepeaterGrid.CurrentCell.Selected = False
         End If
         Update9.Checked = True
     End Sub
@@ -769,6 +769,7 @@ Partial Public Class Manager
                 If Connected2Radio = True Then
                     If ComState = CommStates.OPERATING Then
                         PutInCommandQueue("AT$P", PowerCalibration.Value)
+                        ChangesSaved = False
                     End If
                 End If
             End If

@@ -205,10 +205,12 @@ Public Class WMX
 
         s = "" : WMSP.Source = ""
         For di = 0 To 4
+            If SourceID(di) = 0 Then Exit For
             WMSP.Source = WMSP.Source & System.Convert.ToChar(SourceID(di))
         Next
         WMSP.Destination = ""
         For di = 0 To 4
+            If DestinationID(di) = 0 Then Exit For
             WMSP.Destination = WMSP.Destination & System.Convert.ToChar(DestinationID(di))
         Next
         WMSP.RSSI = 0 : s = ""
@@ -224,7 +226,7 @@ Public Class WMX
         WMSP.ControlByte = RxControlByte
         ' Get data part
         s = ""
-        For di = 0 To RxDataLength
+        For di = 0 To RxDataLength - 1
             s = s & System.Convert.ToChar(RXdataBytes(di))
         Next
 
@@ -259,7 +261,7 @@ Public Class WMX
     Private Sub ClearWMXrx()
         Dim i As Integer = 0
         For i = 0 To 4
-            SourceID(i) = 0 : DestinationID(i) = 0 : TheChecksum(i) = 0
+            SourceID(i) = 0 : DestinationID(i) = 0 : TheChecksum(i) = 0 : TheRSSI(i) = 0
         Next
         GroupNum(0) = 0 : GroupNum(1) = 0 : GroupNum(2) = 0 : TheIndex = 0
     End Sub
@@ -318,7 +320,7 @@ Public Class WMX
         If (DataStart > 0) And (DataEnd > DataStart) And (i < MAX_WMX_LEN) And (DataEnd < i) And (DataStart < DataEnd) Then
             '' get destination ID
             pos = 2
-            s = Mid(WMX, pos, 2)
+            s = Mid(WMX, pos, 1)
             WMS.Destination = ""
             While (Asc(s) >= &H30) And (j < 5) And (pos < DataStart)
                 WMS.Destination = WMS.Destination & s : pos += 1
@@ -346,7 +348,7 @@ Public Class WMX
                 End While
                 WMS.Sequence = Val(NumString)
             End If
-            WMS.Sequence = 0 : NumString = ""
+            NumString = ""
             If startRSSI > 0 Then
                 pos = startRSSI + 1
                 s = Mid(WMX, pos, 1)
@@ -358,10 +360,12 @@ Public Class WMX
             End If
             pos = DataStart + 1
             count = 0
-            While pos < (DataEnd - DataStart)
-                C = Mid(WMX, pos, 1)
+            WMS.DataBytes = New Byte(MAX_WMX_LEN) {}
+            ' The data ends at the DLE before ETX.
+            While pos < DataEnd - 1
+                C = Asc(Mid(WMX, pos, 1))
                 If C = &HFF Then
-                    pos += 1 : C = Mid(WMX, pos, 1)
+                    pos += 1 : C = Asc(Mid(WMX, pos, 1))
                     WMS.DataBytes(count) = &HFF - C
                 Else : WMS.DataBytes(count) = C
                 End If
@@ -443,11 +447,11 @@ Public Class WMX
                     i += 1
                 End While
                 SerialViewer.Refresh()
-                Manager.SerialPort1.Write(WX)
+                Manager.SerialPort1.Write(WX, 0, i)
             End If
 
         Catch ex As Exception
-
+            MsgBox("Message not sent. " & ex.Message)
         End Try
     End Sub
     Private Function BinaryEncodeWMX(ByRef bdata() As Char, ByRef ByteCount As Integer) As Array

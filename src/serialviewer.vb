@@ -42,7 +42,7 @@ Public Class SerialViewer
             ' Copy from the highest index down so each cell takes its left neighbour's old value
             ' before that neighbour is overwritten; each new character pushes the others one
             ' column right.
-            For i = (MAX_COLS - 1) To 1 Step -1
+            For i = MAX_COLS To 1 Step -1
                 Me.DataGridViewRX.Rows(0).Cells(i).Value = Me.DataGridViewRX.Rows(0).Cells(i - 1).Value
                 Me.DataGridViewRX.Rows(1).Cells(i).Value = Me.DataGridViewRX.Rows(1).Cells(i - 1).Value
             Next
@@ -56,7 +56,7 @@ Public Class SerialViewer
         'this puts the character rollover into effect
         If (Me.DataGridViewTX.Rows.Count > 1) Then
 
-            For i = (MAX_COLS - 1) To 1 Step -1
+            For i = MAX_COLS To 1 Step -1
                 Me.DataGridViewTX.Rows(0).Cells(i).Value = Me.DataGridViewTX.Rows(0).Cells(i - 1).Value
                 Me.DataGridViewTX.Rows(1).Cells(i).Value = Me.DataGridViewTX.Rows(1).Cells(i - 1).Value
             Next
@@ -66,7 +66,7 @@ Public Class SerialViewer
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        For ColCount = 0 To (MAX_COLS - 1)
+        For ColCount = 0 To MAX_COLS
             Me.DataGridViewTX.Rows(0).Cells(ColCount).Value = 0                 'Clear all cell contents
             Me.DataGridViewTX.Rows(1).Cells(ColCount).Value = 0
 

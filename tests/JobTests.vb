@@ -58,6 +58,8 @@ Public Class JobTests
                 Main.RepeatEnable.Checked = True
                 Main.RepeaterGrid.Item(0, 2).Value = "12**"
                 Main.RepeaterGrid.Item(1, 2).Value = "0042"
+                Main.PowerOutputSetting.Value = 30
+                Main.Update4.Checked = True
             End Sub)
         Assert.True(Act(Function() Main.Update9.Checked))
         Act(Sub() Main.WriteButton.PerformClick())
@@ -76,12 +78,29 @@ Public Class JobTests
         Assert.Equal("451.5", Act(Function() Main.FreqTree.Nodes(1).Nodes(0).Text))
         Assert.Equal("12**", Act(Function() Main.RepeaterGrid.Item(0, 2).Value))
         Assert.Equal("0042", Act(Function() Main.RepeaterGrid.Item(1, 2).Value))
+        Assert.Equal(30, Act(Function() CInt(Main.PowerOutputSetting.Value)))
         Act(Sub() Main.StoreAllBut.PerformClick())
         Assert.True(Act(Function() Main.Update4.Checked And Main.Update10.Checked And Main.FreqTree.Nodes(5).Nodes(1).Checked))
         Act(Sub() Main.ClearUpdates.PerformClick())
         Assert.False(Act(Function() Main.Update1.Checked Or Main.Update4.Checked))
         Act(Sub() Main.GroupNum.Value = 3)
         Assert.True(Act(Function() Main.Update2.Checked))
+        ' As before the repeater tab is first shown: the grid has no current cell.
+        Act(Sub()
+                Main.RepeatEnable.Checked = True
+                Main.ClearUpdates.PerformClick()
+                Main.RepeaterGrid.CurrentCell = Nothing
+                Main.RepeatEnable.Checked = False
+            End Sub)
+        Assert.True(Act(Function() Main.Update9.Checked))
+        ' Typed a character at a time, the mask keeps the order typed.
+        Act(Sub()
+                Main.AddrMask.Text = ""
+                For Each C As Char In "ff00"
+                    Main.AddrMask.SelectedText = C
+                Next
+            End Sub)
+        Assert.Equal("FF**", Act(Function() Main.AddrMask.Text))
     End Sub
 
     <Fact>
@@ -254,6 +273,22 @@ Public Class JobTests
             End Sub)
         Assert.True(WaitFor(Function() Forms.WMX.RxMessageView.Rows.Cast(Of DataGridViewRow).Any(Function(R) ("" & R.Cells("Data").Value).Contains("100234") And ("" & R.Cells("Source").Value).StartsWith("0001"))))
         Assert.True(Act(Function() Forms.SerialViewer.Visible))
+        Assert.True(Act(Function() Forms.WMX.ProcessWMX(Chr(1) & "D5!1" & Chr(2) & "REPORT 1" & Chr(16) & Chr(3) & Chr(4))))
+        ' What Send writes, caught on a pseudo-terminal of its own, ends at the frame's EOT.
+        Dim Link As String = Temp("wmx"), Sent As String = Temp("sent")
+        Using Capture As Process = Process.Start("socat", "-u PTY,link=" & Link & ",raw,echo=0 CREATE:" & Sent)
+            Assert.True(WaitFor(Function() File.Exists(Link)))
+            Act(Sub()
+                    Main.SerialPort1.Close()
+                    Main.SerialPort1.PortName = Link
+                    Main.SerialPort1.Open()
+                    Forms.WMX.SendButton.PerformClick()
+                    Main.SerialPort1.Close()
+                End Sub)
+            Assert.True(WaitFor(Function() File.ReadAllBytes(Sent).LastOrDefault = 4))
+            Assert.DoesNotContain(CByte(0), File.ReadAllBytes(Sent))
+            Capture.Kill()
+        End Using
         Act(Sub() Forms.WMX.Hide())
     End Sub
 
