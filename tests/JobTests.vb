@@ -101,6 +101,13 @@ Public Class JobTests
                 Next
             End Sub)
         Assert.Equal("FF**", Act(Function() Main.AddrMask.Text))
+        ' A channel's own node, once edited, keeps its name.
+        Act(Sub()
+                Main.Interaction.SelectedTab = Main.TabPage1
+                Main.FreqTree.Nodes(0).BeginEdit()
+                Main.FreqTree.Nodes(0).EndEdit(False)
+            End Sub)
+        Assert.Equal("Channel  1", Act(Function() Main.FreqTree.Nodes(0).Text))
     End Sub
 
     <Fact>
