@@ -1,4 +1,0 @@
-Partial Class Manager
-    Inherits System.Windows.Forms.Form
-
-End Class
