@@ -192,7 +192,7 @@ Partial Public Class Manager
         Update5.Checked = True
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EncryptionCheck.CheckedChanged
+    Private Sub EncryptionCheck_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EncryptionCheck.CheckedChanged
         ' Checking replaces whatever was typed with a fixed default phrase. Unchecking writes "0".
         If EncryptionCheck.Checked = True Then
             KeyPhrase.Text = "TORNETO"
@@ -996,11 +996,11 @@ Partial Public Class Manager
 
     End Sub
 
-    Private Sub Button15_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CH4button.Click
+    Private Sub CH4button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CH4button.Click
         TestChannel.Value = 4
     End Sub
 
-    Private Sub Button16_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ch5button.Click
+    Private Sub Ch5button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ch5button.Click
         TestChannel.Value = 5
 
     End Sub

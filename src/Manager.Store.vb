@@ -168,7 +168,7 @@ Partial Public Class Manager
     End Sub
 
     Public Sub StoreTrigSettings()
-        Dim c As Integer
+        Dim EnabledMask As Integer
         Dim temp As String = Str(TrigDXbox.Value)
         Dim bitmask As Integer
         PutInCommandQueue("TRIGDX", temp)
@@ -176,13 +176,13 @@ Partial Public Class Manager
         PutInCommandQueue("PROX", Str(ProxTrigger.Value))
         bitmask = 0
 
-        ' c keeps the enabled-input mask: a bit is set when item 0 of that list is unchecked. Bit
-        ' 0 is In0List, bit 1 is In1List and bit 2 is In2List.
+        ' EnabledMask keeps the enabled inputs: a bit is set when item 0 of that list is unchecked.
+        ' Bit 0 is In0List, bit 1 is In1List and bit 2 is In2List.
         If Not (In0List.GetItemChecked(0)) Then bitmask += 1
         If Not (In1List.GetItemChecked(0)) Then bitmask += 2
         If Not (In2List.GetItemChecked(0)) Then bitmask += 4
 
-        c = bitmask
+        EnabledMask = bitmask
         PutInCommandQueue("TRIGBITS", Str(bitmask))
 
         bitmask = 0
@@ -190,9 +190,9 @@ Partial Public Class Manager
         If (In1List.GetItemChecked(2)) Then bitmask += 2
         If (In2List.GetItemChecked(2)) Then bitmask += 4
         ' Polarity is masked by the enabled inputs, so a disabled input always sends 0. For
-        ' example, with inputs 0 and 2 enabled, c = 5; if In1List and In2List both check item 2,
-        ' the result is 6 And 5 = 4.
-        bitmask = bitmask And c
+        ' example, with inputs 0 and 2 enabled, EnabledMask = 5; if In1List and In2List both check
+        ' item 2, the result is 6 And 5 = 4.
+        bitmask = bitmask And EnabledMask
         PutInCommandQueue("TRIGPOL", Str(bitmask))
 
         bitmask = 0
@@ -200,7 +200,7 @@ Partial Public Class Manager
         If (In1List.GetItemChecked(3)) Then bitmask += 2
         If (In2List.GetItemChecked(3)) Then bitmask += 4
         ' The edge mask is limited to enabled inputs in the same way as TRIGPOL.
-        bitmask = bitmask And c
+        bitmask = bitmask And EnabledMask
         PutInCommandQueue("TRIGEX", Str(bitmask))
 
     End Sub
@@ -329,7 +329,7 @@ Partial Public Class Manager
 
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Update7.CheckedChanged
+    Private Sub Update7_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Update7.CheckedChanged
 
     End Sub
 
@@ -340,23 +340,23 @@ Partial Public Class Manager
 
     ''' <summary>
     ''' Snaps TX rate down to a multiple of its Increment, which FrameTime_ValueChanged keeps equal
-    ''' to the frame time. For example, with Increment 50 and value 130, khz = 100. A nonzero value
-    ''' below one frame becomes the frame time instead of 0.
+    ''' to the frame time. For example, with Increment 50 and value 130, the rate becomes 100. A
+    ''' nonzero value below one frame becomes the frame time instead of 0.
     ''' </summary>
     Private Sub TXrate_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXrate.ValueChanged
         Update6.Checked = True
         Try
-            Dim khz As Integer
+            Dim SnappedRate As Integer
             If TXrate.Value > 0 Then
-                khz = CInt(TXrate.Increment * Int(TXrate.Value / TXrate.Increment))
-                If khz = 0 Then khz = CInt(FrameTime.Value)
+                SnappedRate = CInt(TXrate.Increment * Int(TXrate.Value / TXrate.Increment))
+                If SnappedRate = 0 Then SnappedRate = CInt(FrameTime.Value)
             Else
-                khz = 0
+                SnappedRate = 0
             End If
-            If khz >= 0 Then
+            If SnappedRate >= 0 Then
                 ' Assigning Value here raises ValueChanged again. The second pass finds a whole
                 ' multiple, so the value does not change and the chain stops.
-                TXrate.Value = khz
+                TXrate.Value = SnappedRate
             End If
         Catch ex As Exception
             ' Runs when the snap throws, for example a zero Increment or a result outside Minimum

@@ -1,7 +1,7 @@
 Public Class SerialViewer
     Const MAX_COLS = 40                                        'Index of the last column of DataGridViewTX and DataGridViewRX (cells are numbered from zero)
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SerialViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Build the grid for data being transmitted from the PC
         For ColCount = 0 To MAX_COLS
             Me.DataGridViewTX.Columns.Add(ColCount.ToString, ColCount.ToString)
