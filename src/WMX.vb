@@ -43,14 +43,14 @@ Public Class WMX
     Dim CharsIn(MAX_INPUT) As Byte
     Dim CharCount As Integer = 0
     Dim WMX_RXstate As Integer = WMXrxing.NO_CHARS_YET
-    Dim SourceID(4) As Byte
-    Dim DestinationID(4) As Byte
-    Dim GroupNum(3) As Byte
-    Dim SequenceNum(3) As Byte
+    Dim SourceID(MAX_ID_LEN) As Byte
+    Dim DestinationID(MAX_ID_LEN) As Byte
+    Dim GroupNum(MAX_GROUP_LEN) As Byte
+    Dim SequenceNum(MAX_SEQ_LEN) As Byte
     Dim TheIndex As Integer = 0
     Dim RXdataBytes(MAX_INPUT) As Byte
-    Dim TheChecksum(4) As Byte
-    Dim TheRSSI(4) As Byte
+    Dim TheChecksum(MAX_CKS_LEN) As Byte
+    Dim TheRSSI(MAX_RSSI_LEN) As Byte
     Dim RxControlByte As Byte
     Dim WMXmessagesReceived As Long = 0
     Dim RxMessageTimer As Integer = 0
@@ -93,7 +93,7 @@ Public Class WMX
                 Else
                     DestinationID(TheIndex) = C : TheIndex += 1
                 End If
-                If TheIndex > 4 Then ErrorWithRX()
+                If TheIndex > MAX_ID_LEN Then ErrorWithRX()
 
             Case WMXrxing.GOT_SEPARATOR_1
                 ' Source ID starts after S1 separator
@@ -110,7 +110,7 @@ Public Class WMX
                 Else
                     SourceID(TheIndex) = C : TheIndex += 1
                 End If
-                If TheIndex > 4 Then ErrorWithRX()
+                If TheIndex > MAX_ID_LEN Then ErrorWithRX()
             Case WMXrxing.GOT_SEPARATOR_2
                 ' Group number comes after separator 2 or S3 or S4
                 If C = WMX_S3 Then
@@ -125,7 +125,7 @@ Public Class WMX
                 If C = WMX_SOT Then   ' I am not sure if i got sequence
                     WMX_RXstate = WMXrxing.GOT_START_OF_DATA : TheIndex = 0
                 End If
-                If TheIndex > 3 Then ErrorWithRX()
+                If TheIndex > MAX_GROUP_LEN Then ErrorWithRX()
             Case WMXrxing.GOT_SEPARATOR_3
                 ' not sure if I received sequence number, so this could also have new seperator or sot
                 If C = WMX_SOT Then
@@ -136,7 +136,7 @@ Public Class WMX
                 Else
                     SequenceNum(TheIndex) = C : TheIndex += 1
                 End If
-                If TheIndex > 3 Then ErrorWithRX()
+                If TheIndex > MAX_SEQ_LEN Then ErrorWithRX()
 
             Case WMXrxing.GOT_SEPARATOR_4
                 ' s4 can be after group, sequence or the checksum
@@ -145,7 +145,7 @@ Public Class WMX
                 Else
                     TheRSSI(TheIndex) = C : TheIndex += 1
                 End If
-                If TheIndex > 4 Then ErrorWithRX()
+                If TheIndex > MAX_RSSI_LEN Then ErrorWithRX()
             Case WMXrxing.GOT_START_OF_DATA
                 ' Wait for DLE, 0xFF, or real DATA
                 If C = WMX_DLE Then
@@ -184,7 +184,7 @@ Public Class WMX
                     ClearWMXrx()
                     CharCount = 0 : WMXmessagesReceived += 1
                 End If
-                If TheIndex > 4 Then ErrorWithRX()
+                If TheIndex > MAX_CKS_LEN Then ErrorWithRX()
 
             Case Else ' Unrecognized state - 
                 WMX_RXstate = WMXrxing.NO_CHARS_YET ' reset
@@ -204,17 +204,17 @@ Public Class WMX
         Dim di As Int16 = 0
 
         s = "" : WMSP.Source = ""
-        For di = 0 To 4
+        For di = 0 To MAX_ID_LEN
             If SourceID(di) = 0 Then Exit For
             WMSP.Source = WMSP.Source & System.Convert.ToChar(SourceID(di))
         Next
         WMSP.Destination = ""
-        For di = 0 To 4
+        For di = 0 To MAX_ID_LEN
             If DestinationID(di) = 0 Then Exit For
             WMSP.Destination = WMSP.Destination & System.Convert.ToChar(DestinationID(di))
         Next
         WMSP.RSSI = 0 : s = ""
-        For di = 0 To 4
+        For di = 0 To MAX_RSSI_LEN
             C = TheRSSI(di)
             If (C >= CByte(&H30)) And (C <= CByte(&H39)) Then
                 s = s & System.Convert.ToChar(C)
