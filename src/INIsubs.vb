@@ -6,17 +6,12 @@ Public Module INIsubs
     Function LoadProductConfig(ConfigFile As String) As Integer
         On Error GoTo FileError
 
-        Dim MouseIsDown As Boolean
-        Dim tStr As String, key As String, value As String, lastCommand As Double
-        Dim FileLineCount As Integer, I As Integer, j As Integer
-        Dim AL(0) As Integer
-        AL(0) = 3
+        Dim tStr As String, key As String, value As String
+        Dim FileLineCount As Integer, I As Integer
 
         ' Closes file number 3 first, so a handle left open by an earlier failed run does not
         ' block the FileOpen below.
-        FileClose(AL)
-
-        MouseIsDown = True
+        FileClose(3)
 
         If My.Computer.FileSystem.FileExists(ConfigFile) Then
             FileOpen(3, ConfigFile, OpenMode.Input)
@@ -37,7 +32,7 @@ Public Module INIsubs
                     End If
                 End If
             End While
-            FileClose(AL)
+            FileClose(3)
             'make sure all the command handlers issue a "get" command
             For I = 0 To Manager.FreqTree.Nodes.Count - 1
                 ' Each top-level node must have at least two children, or this indexing throws
@@ -56,7 +51,7 @@ FileError:
         ' FileLineCount counts only the commands passed on, not the lines read, so blank and
         ' comment lines make the reported "Line" lower than the real file line.
         MsgBox("File Access Error!  File is corrupt or missing. Line:" + Str(FileLineCount) + " " + tStr)
-        FileClose(AL)
+        FileClose(3)
         Return (FileLineCount)
     End Function
 
@@ -92,26 +87,26 @@ FileError:
     End Sub
 
     ' Search for valid keywords in our ini file and do something about them.
-    Public Sub IniParse(AL As String)
+    Public Sub IniParse(IniLine As String)
         Dim key As String
         ' Keys are matched without regard to case. Keys with no Case here, such as the header,
         ' SavedOn and END, are ignored.
-        key = Trim(UCase(GetCSWord(AL, 1)))
+        key = Trim(UCase(GetCSWord(IniLine, 1)))
 
         Select Case key
             Case (UCase("MyCompanyName"))
-                MyCompanyName = GetCSWord(AL, 2)
+                MyCompanyName = GetCSWord(IniLine, 2)
             Case (UCase("RadioModel"))
-                RadioModel = GetCSWord(AL, 2)
+                RadioModel = GetCSWord(IniLine, 2)
             Case (UCase("SerPortNum"))
-                SerPortNum = GetCSWord(AL, 2)
+                SerPortNum = GetCSWord(IniLine, 2)
             Case (UCase("SerBaud"))
-                SerBaud = GetCSWord(AL, 2)
+                SerBaud = GetCSWord(IniLine, 2)
             Case (UCase("AutoDetectRadio"))
                 ' Only a value of exactly 1 is read as true, using the numeric second field.
-                Manager.AutoDetect.Checked = IsOne(GetCSInt(AL, 2))
+                Manager.AutoDetect.Checked = IsOne(GetCSInt(IniLine, 2))
             Case (UCase("FactoryFunctions"))
-                FactoryFunctions = IsOne(GetCSInt(AL, 2))
+                FactoryFunctions = IsOne(GetCSInt(IniLine, 2))
                 If FactoryFunctions Then
                     Manager.FactoryBox.Visible = True
                 Else
@@ -120,10 +115,10 @@ FileError:
             Case (UCase("MODEL"))
                 ' find a proper entry in our model type list and select it.
                 Try
-                    PositionCombo(Manager.ModelNumBox, Trim(CStr(GetCSWord(AL, 2))))
+                    PositionCombo(Manager.ModelNumBox, Trim(CStr(GetCSWord(IniLine, 2))))
                     Manager.InitConfigWindows(Manager.ModelNumBox.SelectedIndex)
                 Catch ex As Exception
-                    MsgBox("Unsupported model: " & Trim((GetCSWord(AL, 2))))
+                    MsgBox("Unsupported model: " & Trim((GetCSWord(IniLine, 2))))
                 End Try
         End Select
     End Sub
@@ -133,15 +128,10 @@ FileError:
     '----------------------------------------------------------------------------------------------
     Public Sub LoadConfig(ConfigFile As String)
         On Error GoTo FileError
-        Dim MouseIsDown As Boolean
         Dim tStr As String
         Dim I As Integer, ans As Integer
-        Dim AL(0) As Integer
 
-        AL(0) = 2
-        FileClose(AL)
-
-        MouseIsDown = True
+        FileClose(2)
 
         ' There is no existence check, so a missing file goes straight to FileError. There, "Yes"
         ' rewrites the file from the current control values, and "No" ends the whole application.
@@ -152,11 +142,11 @@ FileError:
             IniParse(tStr) ' find any keywords and apply their meaning.
             I = I + 1                   'Increment the counter
         End While
-        FileClose(AL)
+        FileClose(2)
         Exit Sub 'All done if no failure.
 
 FileError:
-        FileClose(AL)
+        FileClose(2)
         ans = MsgBox("Critical Error!  Manager.ini file is corrupt or missing. Line:" + Str(I) + " " + tStr + vbCr + "Recreate it?", MsgBoxStyle.YesNo)
         If ans = MsgBoxResult.Yes Then
             SaveConfig(ConfigFile)

@@ -64,7 +64,6 @@ Public Class IPComm
 
     Public Sub OpenThePorts()
         Dim J As Short
-        Dim Me_string1 As String = ""
 
         For J = 1 To MAX_CHANNELS
             Try
@@ -77,10 +76,8 @@ Public Class IPComm
     End Sub
     Public Sub OpenAport(ByVal I As Integer)
 
-        Dim PortFlashMessage As String = ""
         Dim Isthere As Boolean
         Dim StartupMsg As String
-        Dim MyPortScan As Int32 = 13000
         Dim ThisHost As IPHostEntry = Dns.GetHostEntry(Dns.GetHostName())
         Dim X As Short
         Dim Choice As Short
@@ -103,8 +100,7 @@ Public Class IPComm
                 For X = 1 To MAX_CHANNELS
                     ' Every other channel is compared, enabled or not, so a disabled channel still
                     ' reserves its port number.
-                    If CType(DataChannel(X).IPPort, Integer) = _
-                        DataChannel(I).IPPort And X <> I Then
+                    If DataChannel(X).IPPort = DataChannel(I).IPPort And X <> I Then
                         Isthere = True
                         StartupMsg = "Duplicate IP Listening Port Number"
                     End If

@@ -55,7 +55,6 @@ Partial Public Class Manager
     ''' since Trim of Nothing is an empty string.
     ''' </summary>
     Public Sub ValidateRepeaterEntries()
-        Dim text1 As String
         ' Commits the cell being edited so the loop reads the typed value instead of the value
         ' from before the edit.
         RepeaterGrid.EndEdit()
@@ -73,10 +72,8 @@ Partial Public Class Manager
                 RepeaterGrid.Item(0, Index - 1).Value = "****"
             End If
 
-            text1 = Microsoft.VisualBasic.Right("0000" + Trim(CType(RepeaterGrid.Item(1, Index - 1).Value, String)), 4)
-            RepeaterGrid.Item(1, Index - 1).Value = text1
-            text1 = Microsoft.VisualBasic.Right("0000" + Trim(CType(RepeaterGrid.Item(0, Index - 1).Value, String)), 4)
-            RepeaterGrid.Item(0, Index - 1).Value = text1
+            RepeaterGrid.Item(1, Index - 1).Value = Microsoft.VisualBasic.Right("0000" + Trim(CType(RepeaterGrid.Item(1, Index - 1).Value, String)), 4)
+            RepeaterGrid.Item(0, Index - 1).Value = Microsoft.VisualBasic.Right("0000" + Trim(CType(RepeaterGrid.Item(0, Index - 1).Value, String)), 4)
         Next
 
     End Sub
@@ -955,7 +952,7 @@ Partial Public Class Manager
                 PingResult.Text = "Sending..."
 
                 ' Pads to four digits: 42 is sent as "0042".
-                PutInCommandQueue("PING", CType(Microsoft.VisualBasic.Right("0000" & id.ToString.Trim, 4), String))
+                PutInCommandQueue("PING", Microsoft.VisualBasic.Right("0000" & id.ToString.Trim, 4))
 
             Else
 

@@ -169,9 +169,8 @@ Partial Public Class Manager
 
     Public Sub StoreTrigSettings()
         Dim EnabledMask As Integer
-        Dim temp As String = Str(TrigDXbox.Value)
         Dim bitmask As Integer
-        PutInCommandQueue("TRIGDX", temp)
+        PutInCommandQueue("TRIGDX", Str(TrigDXbox.Value))
         PutInCommandQueue("TRIGSPEED", Str(TrigSpeed.Value))
         PutInCommandQueue("PROX", Str(ProxTrigger.Value))
         bitmask = 0
@@ -395,7 +394,6 @@ Partial Public Class Manager
     ''' Any exception is swallowed, so a failed cast or index leaves the list unchanged.
     ''' </summary>
     Private Sub ItemChecked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ItemCheckEventArgs) Handles In0List.ItemCheck, In1List.ItemCheck, In2List.ItemCheck
-        Dim q As Integer
         Dim h As Integer
         Dim n As Integer
         n = e.Index
@@ -404,7 +402,6 @@ Partial Public Class Manager
 
 
             o = CType(sender, CheckedListBox)
-            q = o.Tag
             Update8.Checked = True
             For h = 0 To o.Items.Count - 1
                 If h <> n Then
@@ -613,17 +610,17 @@ Partial Public Class Manager
         If (In0List.Items.Count >= 3) And In0List.Enabled Then  ' Check for sufficient inputs to be able to enable/disable inputs
 
 
-            If Not (In0List.GetItemChecked(0)) Then RadioInputs.TrigBits = RadioInputs.TrigBits Or 1.0
-            If Not (In1List.GetItemChecked(0)) Then RadioInputs.TrigBits = RadioInputs.TrigBits Or 2.0
-            If Not (In2List.GetItemChecked(0)) Then RadioInputs.TrigBits = RadioInputs.TrigBits Or 4.0
+            If Not (In0List.GetItemChecked(0)) Then RadioInputs.TrigBits = RadioInputs.TrigBits Or 1
+            If Not (In1List.GetItemChecked(0)) Then RadioInputs.TrigBits = RadioInputs.TrigBits Or 2
+            If Not (In2List.GetItemChecked(0)) Then RadioInputs.TrigBits = RadioInputs.TrigBits Or 4
             RadioInputs.TrigPol = 0
-            If (In0List.GetItemChecked(2)) Then RadioInputs.TrigPol = RadioInputs.TrigPol Or 1.0
-            If (In1List.GetItemChecked(2)) Then RadioInputs.TrigPol = RadioInputs.TrigPol Or 2.0
-            If (In2List.GetItemChecked(2)) Then RadioInputs.TrigPol = RadioInputs.TrigPol Or 4.0
+            If (In0List.GetItemChecked(2)) Then RadioInputs.TrigPol = RadioInputs.TrigPol Or 1
+            If (In1List.GetItemChecked(2)) Then RadioInputs.TrigPol = RadioInputs.TrigPol Or 2
+            If (In2List.GetItemChecked(2)) Then RadioInputs.TrigPol = RadioInputs.TrigPol Or 4
             RadioInputs.TrigEX = 0
-            If (In0List.GetItemChecked(3)) Then RadioInputs.TrigEX = RadioInputs.TrigEX Or 1.0
-            If (In1List.GetItemChecked(3)) Then RadioInputs.TrigEX = RadioInputs.TrigEX Or 2.0
-            If (In2List.GetItemChecked(3)) Then RadioInputs.TrigEX = RadioInputs.TrigEX Or 4.0
+            If (In0List.GetItemChecked(3)) Then RadioInputs.TrigEX = RadioInputs.TrigEX Or 1
+            If (In1List.GetItemChecked(3)) Then RadioInputs.TrigEX = RadioInputs.TrigEX Or 2
+            If (In2List.GetItemChecked(3)) Then RadioInputs.TrigEX = RadioInputs.TrigEX Or 4
 
         Else
             'Disables all inputs if any are disabled
