@@ -19,15 +19,15 @@ Public Class DefaultValues
     ''' </summary>
     Public Sub AddDefaultValueRow(ByVal S As String)
         Dim Name As String
-        Dim Val3 As String
+        Dim Value As String
 
         If S Is Nothing Then Exit Sub
         ' A saved line ends with an extra carriage return; drop line-end characters first.
         S = Trim(Replace(Replace(S, vbCr, ""), vbLf, ""))
         Name = CStr(GetCSWord(S, 2))
-        Val3 = CStr(GetCSWord(S, 3))
+        Value = CStr(GetCSWord(S, 3))
         If Len(Name) > 0 And InStr(Name, ",") = 0 Then
-            ValuesGrid.Rows.Add(Name, Val3)
+            ValuesGrid.Rows.Add(Name, Value)
         End If
     End Sub
 

@@ -76,7 +76,7 @@ Public Class IPComm
     End Sub
     Public Sub OpenAport(ByVal I As Integer)
 
-        Dim Isthere As Boolean
+        Dim IsThere As Boolean
         Dim StartupMsg As String
         Dim ThisHost As IPHostEntry = Dns.GetHostEntry(Dns.GetHostName())
         Dim X As Short
@@ -101,14 +101,14 @@ Public Class IPComm
                     ' Every other channel is compared, enabled or not, so a disabled channel still
                     ' reserves its port number.
                     If DataChannel(X).IPPort = DataChannel(I).IPPort And X <> I Then
-                        Isthere = True
+                        IsThere = True
                         StartupMsg = "Duplicate IP Listening Port Number"
                     End If
                 Next X
 
                 ' Ports 0 to 1023 are rejected; 1024 and above pass.
                 If (DataChannel(I).IPPort) < 1024 Then
-                    Isthere = True
+                    IsThere = True
                     StartupMsg = "Port number must tbe greater than 1024."
                 End If
 

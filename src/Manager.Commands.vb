@@ -466,7 +466,7 @@ BadTest:
       CurrentOperation = 5
     Else
       ' With the port closed, the button starts port discovery instead.
-      ComState = CommStates.Discover
+      ComState = CommStates.DISCOVER
 
     End If
   End Sub
